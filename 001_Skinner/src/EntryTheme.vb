@@ -61,6 +61,14 @@ Partial Public Class EntryTheme
         e.Graphics.DrawString(Me.ParentForm.Text, New Font("Trebuchet MS", 10, FontStyle.Bold), New SolidBrush(Color.Black), e.ClipRectangle.X + 10, e.ClipRectangle.Y + 5)
 
     End Sub
+    Private Sub Panel5_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        ' A left press starts the drag. The offset keeps the form's corner where it was relative to
+        ' the pointer, so the window does not jump on the first move.
+        If e.Button = Windows.Forms.MouseButtons.Left Then
+            mouseOffset = New Point(fr.Left - MousePosition.X, fr.Top - MousePosition.Y)
+            isMouseDown = True
+        End If
+    End Sub
     Private Sub Panel5_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Panel5.MouseMove
         If isMouseDown Then
             Dim mousePos As Point = MousePosition

@@ -241,6 +241,15 @@ Public Class Theme
         End If
     End Sub
 
+    Public Sub Panel1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        ' A left press starts the drag. The offset keeps the form's corner where it was relative to
+        ' the pointer, so the window does not jump on the first move.
+        If e.Button = Windows.Forms.MouseButtons.Left Then
+            mouseOffset = New Point(fr.Left - MousePosition.X, fr.Top - MousePosition.Y)
+            isMouseDown = True
+        End If
+    End Sub
+
     Public Sub Panel1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Panel1.MouseMove
         ' Moves happen only while the left-button drag flag is set. It is cleared on left MouseUp.
         If isMouseDown = True Then
@@ -278,6 +287,13 @@ Public Class Theme
         AddHandler fr.MouseMove, New MouseEventHandler(AddressOf Panel5_MouseMove)
         AddHandler fr.MouseUp, New MouseEventHandler(AddressOf Panel5_MouseUp)
     End Sub
+    Public Sub Panel4_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        If e.Button = Windows.Forms.MouseButtons.Left Then
+            mouseOffset = New Point(fr.Left - MousePosition.X, fr.Top - MousePosition.Y)
+            isMouseDown = True
+        End If
+    End Sub
+
     Public Sub Panel4_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Panel4.MouseMove
         If isMouseDown = True Then
             Dim myPosition As Point = MousePosition
@@ -290,6 +306,13 @@ Public Class Theme
     Public Sub Panel4_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Panel4.MouseUp
         If e.Button = Windows.Forms.MouseButtons.Left Then
             isMouseDown = False
+        End If
+    End Sub
+
+    Public Sub Panel5_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        If e.Button = Windows.Forms.MouseButtons.Left Then
+            mouseOffset = New Point(fr.Left - MousePosition.X, fr.Top - MousePosition.Y)
+            isMouseDown = True
         End If
     End Sub
 
