@@ -321,6 +321,7 @@ Public Class frmUninstall
     End Sub
     Public Sub Registry_Entry(ByVal ip_path As String, ByVal strKeyName As String)
         Dim HKCU As RegistryKey, path As String, key As RegistryKey
+        Load_hv()
         load_reg(ip_path, strKeyName)
         ' Every path below starts with strKeyName because the hive is mounted under
         ' HKEY_USERS\strKeyName.
