@@ -4,7 +4,7 @@
 ''' </summary>
 Public MustInherit Class HostWindow
     Inherits Form
-    Friend WithEvents Theme1 As New Skinner.Theme
+    Private ReadOnly Theme1 As New Skinner.Theme
 
     Protected Sub New(ByVal strTitle As String)
         Me.Name = Me.GetType().Name
