@@ -28,14 +28,12 @@ Public Class UninstallerRunTests
 
     ''' <summary>
     ''' Waits for the next window with the uninstaller's title and presses keys on it. xdotool
-    ''' lingers two seconds, so that no process of the tests ends while the uninstaller reads the
-    ''' names of the running processes: under Mono, reading the name of one that has ended throws.
-    ''' xdotool stops on an X error when a window that the uninstaller closes vanishes while it
+    ''' stops on an X error when a window that the uninstaller closes vanishes while it
     ''' searches; it is then run again.
     ''' </summary>
     Private Shared Sub Answer(ByVal ParamArray keys As String())
         For attempt As Integer = 1 To 3
-            Using xdotool As Process = Start("xdotool", "search --sync --onlyvisible --name ""^Uninstall Hotel Management System$"" windowfocus --sync %1 sleep 0.5 key " & String.Join(" ", keys) & " sleep 2")
+            Using xdotool As Process = Start("xdotool", "search --sync --onlyvisible --name ""^Uninstall Hotel Management System$"" windowfocus --sync %1 sleep 0.5 key " & String.Join(" ", keys))
                 Assert.True(xdotool.WaitForExit(30000))
                 If xdotool.ExitCode = 0 Then Return
             End Using

@@ -505,9 +505,13 @@ Public Class frmUninstall
 
             ' ProcessName has no ".exe" extension, so it is compared in lower case with the bare
             ' names. The first match returns True.
-            If (PM.ProcessName.ToLower.Equals(strClienttech) OrElse PM.ProcessName.ToLower.Equals(strCSSTech) OrElse PM.ProcessName.ToLower.Equals(strCSSWebFilter)) Then                     
-                Return True
-            End If
+            Try
+                If (PM.ProcessName.ToLower.Equals(strClienttech) OrElse PM.ProcessName.ToLower.Equals(strCSSTech) OrElse PM.ProcessName.ToLower.Equals(strCSSWebFilter)) Then                     
+                    Return True
+                End If
+            Catch ex As InvalidOperationException
+                ' The process has ended since the list was taken: it is skipped.
+            End Try
         Next
 
         Return BusyResult
@@ -528,12 +532,15 @@ Public Class frmUninstall
 
         Dim bTerminate As Boolean = False
         For Each PM As Process In ProcessCol
-            If (PM.ProcessName.ToLower.Equals(strClienttech) Or PM.ProcessName.ToLower.Equals(strCSSTech) Or PM.ProcessName.ToLower.Equals(strCSSWebFilter)) Then
-                bTerminate = True
-                ' Kill throws if a process cannot be ended or has already exited, and that stops
-                ' the loop.
-                PM.Kill()
-            End If
+            Try
+                If (PM.ProcessName.ToLower.Equals(strClienttech) Or PM.ProcessName.ToLower.Equals(strCSSTech) Or PM.ProcessName.ToLower.Equals(strCSSWebFilter)) Then
+                    bTerminate = True
+                    ' Kill throws if a process cannot be ended, and that stops the loop.
+                    PM.Kill()
+                End If
+            Catch ex As InvalidOperationException
+                ' The process has ended since the list was taken: it is skipped.
+            End Try
         Next
 
     End Sub
