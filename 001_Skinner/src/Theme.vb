@@ -288,10 +288,7 @@ Public Class Theme
         AddHandler fr.MouseUp, New MouseEventHandler(AddressOf Panel5_MouseUp)
     End Sub
     Public Sub Panel4_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
-        If e.Button = Windows.Forms.MouseButtons.Left Then
-            mouseOffset = New Point(fr.Left - MousePosition.X, fr.Top - MousePosition.Y)
-            isMouseDown = True
-        End If
+        Panel1_MouseDown(sender, e)
     End Sub
 
     Public Sub Panel4_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Panel4.MouseMove
@@ -310,10 +307,7 @@ Public Class Theme
     End Sub
 
     Public Sub Panel5_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
-        If e.Button = Windows.Forms.MouseButtons.Left Then
-            mouseOffset = New Point(fr.Left - MousePosition.X, fr.Top - MousePosition.Y)
-            isMouseDown = True
-        End If
+        Panel1_MouseDown(sender, e)
     End Sub
 
     Public Sub Panel5_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Panel5.MouseMove
