@@ -56,6 +56,29 @@ Public Class SkinTests
     End Sub
 
     <Fact>
+    Public Sub BothSkinsMakeTheirGreySeeThroughOnTheHostForm()
+        For Each skin As Control In New Control() {New Theme(), New EntryTheme()}
+            Using f As Form = Host(skin)
+                Assert.Equal(Color.FromArgb(121, 121, 121), f.TransparencyKey)
+            End Using
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub EntryThemeDrawsTheTitleInPlaceWhenOnlyPartIsRepainted()
+        Dim skin As New EntryTheme()
+        Using f As Form = Host(skin), canvas As New Bitmap(skin.Panel5.Width, 30), g As Graphics = Graphics.FromImage(canvas)
+            f.Text = "Uninstall"
+            g.Clear(Color.White)
+            Raise(skin.Panel5, "Paint", New PaintEventArgs(g, New Rectangle(200, 0, 100, 30)))
+            Dim inked = From x In Enumerable.Range(0, canvas.Width), y In Enumerable.Range(0, canvas.Height)
+                        Where canvas.GetPixel(x, y).R < 128 Select x
+            Assert.InRange(inked.Min(), 10, 20)
+            Assert.InRange(inked.Max(), 20, 150)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub HelpIconPutsTheHostsTitleAndTextOnTheBalloon()
         Dim skin As New Theme() With {.ToolTipTitle = "Reports", .ToolTipText = "Pick a day to see its report."}
         Using f As Form = Host(skin)

@@ -58,7 +58,9 @@ Partial Public Class EntryTheme
     End Sub
 
     Private Sub Panel5_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel5.Paint
-        e.Graphics.DrawString(Me.ParentForm.Text, New Font("Trebuchet MS", 10, FontStyle.Bold), New SolidBrush(Color.Black), e.ClipRectangle.X + 10, e.ClipRectangle.Y + 5)
+        Using textFont As New Font("Trebuchet MS", 10, FontStyle.Bold), textBrush As New SolidBrush(Color.Black)
+            e.Graphics.DrawString(Me.ParentForm.Text, textFont, textBrush, 10, 5)
+        End Using
 
     End Sub
     Private Sub Panel5_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
@@ -93,6 +95,7 @@ Partial Public Class EntryTheme
     ''' surface; ParentForm must exist by this point.
     ''' </summary>
     Protected Overrides Sub OnCreateControl()
+        MyBase.OnCreateControl()
         fr = Me.ParentForm
         AddHandler fr.MouseDown, AddressOf Panel5_MouseDown
         AddHandler fr.MouseMove, AddressOf Panel5_MouseMove

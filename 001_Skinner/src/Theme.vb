@@ -35,13 +35,15 @@ Public Class Theme
     End Sub
 
     Public Sub pbxTop_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
-        e.Graphics.DrawString(Me.ParentForm.Text, New Font("Trebuchet MS", 10, FontStyle.Bold), New SolidBrush(Color.Black), _
-                              e.ClipRectangle.X + 10, e.ClipRectangle.Y + 5)
+        Using textFont As New Font("Trebuchet MS", 10, FontStyle.Bold), textBrush As New SolidBrush(Color.Black)
+            e.Graphics.DrawString(Me.ParentForm.Text, textFont, textBrush, 10, 5)
+        End Using
     End Sub
 
     Public Sub Panel4_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel4.Paint
-        e.Graphics.DrawString("Child Safe Solutions", New Font("Trebuchet MS", 8, FontStyle.Bold), New SolidBrush(Color.Black), _
-                              e.ClipRectangle.X + 45, e.ClipRectangle.Y + 20)
+        Using textFont As New Font("Trebuchet MS", 8, FontStyle.Bold), textBrush As New SolidBrush(Color.Black)
+            e.Graphics.DrawString("Child Safe Solutions", textFont, textBrush, 45, 20)
+        End Using
     End Sub
 
     Public Sub pbxMinimize_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles pbxMinimize.MouseEnter
@@ -69,8 +71,9 @@ Public Class Theme
     End Sub
 
     Public Sub Panel1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel1.Paint
-        e.Graphics.DrawString(Me.ParentForm.Text, New Font("Trebuchet MS", 10, FontStyle.Bold), New SolidBrush(Color.Black), _
-                             e.ClipRectangle.X + 5, e.ClipRectangle.Y + 5)
+        Using textFont As New Font("Trebuchet MS", 10, FontStyle.Bold), textBrush As New SolidBrush(Color.Black)
+            e.Graphics.DrawString(Me.ParentForm.Text, textFont, textBrush, 5, 5)
+        End Using
     End Sub
 
     ''' <summary>
@@ -135,13 +138,15 @@ Public Class Theme
     ''' hover keeps the label.
     ''' </summary>
     Public Sub pbxHome_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pbxHome.Paint
-        e.Graphics.DrawString("Home", New Font("Trebuchet MS", 10, FontStyle.Bold), New SolidBrush(Color.White), _
-                             e.ClipRectangle.X + 40, e.ClipRectangle.Y + 8)
+        Using textFont As New Font("Trebuchet MS", 10, FontStyle.Bold), textBrush As New SolidBrush(Color.White)
+            e.Graphics.DrawString("Home", textFont, textBrush, 40, 8)
+        End Using
     End Sub
 
     Public Sub pbxReport_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pbxReport.Paint
-        e.Graphics.DrawString("Reports", New Font("Trebuchet MS", 10, FontStyle.Bold), New SolidBrush(Color.White), _
-                             e.ClipRectangle.X + 40, e.ClipRectangle.Y + 8)
+        Using textFont As New Font("Trebuchet MS", 10, FontStyle.Bold), textBrush As New SolidBrush(Color.White)
+            e.Graphics.DrawString("Reports", textFont, textBrush, 40, 8)
+        End Using
     End Sub
 
     Private mouseOffset As Point
@@ -152,18 +157,21 @@ Public Class Theme
     Public isMouseDown As Boolean = False
 
     Public Sub pbxOptions_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pbxOptions.Paint
-        e.Graphics.DrawString("Settings", New Font("Trebuchet MS", 10, FontStyle.Bold), New SolidBrush(Color.White), _
-                            e.ClipRectangle.X + 40, e.ClipRectangle.Y + 8)
+        Using textFont As New Font("Trebuchet MS", 10, FontStyle.Bold), textBrush As New SolidBrush(Color.White)
+            e.Graphics.DrawString("Settings", textFont, textBrush, 40, 8)
+        End Using
     End Sub
 
     Public Sub pbxSupport_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pbxSupport.Paint
-        e.Graphics.DrawString("Contact", New Font("Trebuchet MS", 10, FontStyle.Bold), New SolidBrush(Color.White), _
-                            e.ClipRectangle.X + 40, e.ClipRectangle.Y + 8)
+        Using textFont As New Font("Trebuchet MS", 10, FontStyle.Bold), textBrush As New SolidBrush(Color.White)
+            e.Graphics.DrawString("Contact", textFont, textBrush, 40, 8)
+        End Using
     End Sub
 
     Public Sub pbxHelp_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pbxHelp.Paint
-        e.Graphics.DrawString("Guide", New Font("Trebuchet MS", 10, FontStyle.Bold), New SolidBrush(Color.White), _
-                            e.ClipRectangle.X + 40, e.ClipRectangle.Y + 8)
+        Using textFont As New Font("Trebuchet MS", 10, FontStyle.Bold), textBrush As New SolidBrush(Color.White)
+            e.Graphics.DrawString("Guide", textFont, textBrush, 40, 8)
+        End Using
     End Sub
 
     Public Sub pbxHome_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pbxHome.Click, tsmiHome.Click
@@ -274,6 +282,7 @@ Public Class Theme
     ''' moves the window. Each form MouseDown runs all three panel MouseDown handlers.
     ''' </summary>
     Protected Overrides Sub OnCreateControl()
+        MyBase.OnCreateControl()
         fr = Me.ParentForm
         AddHandler fr.MouseDown, New MouseEventHandler(AddressOf Panel1_MouseDown)
         AddHandler fr.MouseMove, New MouseEventHandler(AddressOf Panel1_MouseMove)
