@@ -60,7 +60,7 @@ Public Class UninstallerRunTests
             Assert.True(product.HasExited)
         End Using
         Assert.Null(Registry.LocalMachine.OpenSubKey("SOFTWARE\srv"))
-        Assert.Contains("\MsiExec.exe /I{81D6650E-6B5C-4E6A-AE69-FE5CAA7360BB}", File.ReadAllText(Path.Combine(dir, "Uninstall.bat")))
+        Assert.Contains("\MsiExec.exe /X{81D6650E-6B5C-4E6A-AE69-FE5CAA7360BB}", File.ReadAllText(Path.Combine(dir, "Uninstall.bat")))
         Directory.Delete(dir, True)
     End Sub
 

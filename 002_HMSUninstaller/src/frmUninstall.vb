@@ -23,6 +23,7 @@ Public Class frmUninstall
     Private Declare Function AdjustTokenPrivileges Lib "advapi32" (ByVal TokenHandle As IntPtr, ByVal DisableAllPrivileges As Integer, ByRef NewState As TOKEN_PRIVILEGES, ByVal BufferLength As Integer, ByRef PreviousState As TOKEN_PRIVILEGES, ByRef ReturnLength As Integer) As Integer
     Private Declare Function RegLoadKey Lib "advapi32" (ByVal hKey As UInteger, ByVal lpSubKey As String, ByVal lpFile As String) As Integer
     Private Declare Function RegUnLoadKey Lib "advapi32" (ByVal hKey As UInteger, ByVal lpSubKey As String) As Integer
+    Private Declare Function CloseHandle Lib "kernel32" (ByVal hObject As IntPtr) As Integer
     Private Const TOKEN_ADJUST_PRIVLEGES As UInteger = &H20
     Private Const TOKEN_QUERY As UInteger = &H8
     Private Const SE_PRIVILEGE_ENABLED As UInteger = &H2
@@ -119,6 +120,7 @@ Public Class frmUninstall
         If retval = 0 Then
             Throw New Win32Exception()
         End If
+        CloseHandle(MyToken)
 
     End Sub
     ''' <summary>
@@ -299,6 +301,7 @@ Public Class frmUninstall
             End If
 
         Catch ex As Exception
+            c.MessageShow_Error(ex.Message)
 
         Finally
             GC.Collect()
@@ -440,13 +443,14 @@ Public Class frmUninstall
             p.WaitForExit()
 
             EXE = p.ExitCode()
-            If EXE > 0 And p.HasExited = False Then
+            If EXE > 0 Then
                 AT = 1
-                p.Kill()
+                If p.HasExited = False Then p.Kill()
                 System.Windows.Forms.MessageBox.Show("Failed to update the login hours for the user:" & strUserName & "...", strUserName & "Status", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
             Else
                 AT = 0
             End If
+            p.Dispose()
         Catch ex As Exception
             Throw ex
         End Try
@@ -566,7 +570,7 @@ Public Class frmUninstall
         UninstallerCmdArg = ""
 
         str = Environment.ExpandEnvironmentVariables("%windir%\system32")
-        UninstallerCmdArg = str & "\MsiExec.exe /I{81D6650E-6B5C-4E6A-AE69-FE5CAA7360BB}"
+        UninstallerCmdArg = str & "\MsiExec.exe /X{81D6650E-6B5C-4E6A-AE69-FE5CAA7360BB}"
         
         Dim fnote As New FileInfo(Application.StartupPath & "\Uninstall.bat")
         ' The batch file is written and run only if Uninstall.bat already exists. Its old content
