@@ -24,7 +24,7 @@ Public Class frmUninstall
     Private Declare Function RegLoadKey Lib "advapi32" (ByVal hKey As UInteger, ByVal lpSubKey As String, ByVal lpFile As String) As Integer
     Private Declare Function RegUnLoadKey Lib "advapi32" (ByVal hKey As UInteger, ByVal lpSubKey As String) As Integer
     Private Declare Function CloseHandle Lib "kernel32" (ByVal hObject As IntPtr) As Integer
-    Private Const TOKEN_ADJUST_PRIVLEGES As UInteger = &H20
+    Private Const TOKEN_ADJUST_PRIVILEGES As UInteger = &H20
     Private Const TOKEN_QUERY As UInteger = &H8
     Private Const SE_PRIVILEGE_ENABLED As UInteger = &H2
     Private Const HKEY_USERS As UInteger = &H80000003UI
@@ -83,7 +83,7 @@ Public Class frmUninstall
 
         ' The token needs adjust rights to enable privileges and query rights alongside them. A
         ' zero return means failure, and the Win32Exception reports the last error.
-        retval = OpenProcessToken(hProcess, TOKEN_ADJUST_PRIVLEGES Or TOKEN_QUERY, MyToken)
+        retval = OpenProcessToken(hProcess, TOKEN_ADJUST_PRIVILEGES Or TOKEN_QUERY, MyToken)
         If retval = 0 Then
             Throw New Win32Exception()
         End If
