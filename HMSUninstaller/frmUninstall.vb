@@ -129,13 +129,13 @@ Public Class frmUninstall
     ''' </summary>
     Private Sub Disable(ByVal path As String, ByVal disable As Boolean, ByVal names As String, ByVal message As String, ByVal ip_path As String, ByVal strKeyName As String)
 
-        Dim rockKey As RegistryKey, Hkcu As RegistryKey
+        Dim regKey As RegistryKey, Hkcu As RegistryKey
         load_reg(ip_path, strKeyName)
         Hkcu = Registry.Users
-        rockKey = Hkcu.CreateSubKey(path)
+        regKey = Hkcu.CreateSubKey(path)
 
-        If disable = True Then rockKey.SetValue(names, 1, RegistryValueKind.DWord)
-        rockKey.Close()
+        If disable = True Then regKey.SetValue(names, 1, RegistryValueKind.DWord)
+        regKey.Close()
         Hkcu.Close()
 
         unload_reg(strKeyName, True)
@@ -147,13 +147,13 @@ Public Class frmUninstall
     ''' </summary>
     Private Sub Enable(ByVal path As String, ByVal disable As Boolean, ByVal names As String, ByVal message As String, ByVal ip_path As String, ByVal strKeyName As String)
 
-        Dim rockKey As RegistryKey, Hkcu As RegistryKey
+        Dim regKey As RegistryKey, Hkcu As RegistryKey
         load_reg(ip_path, strKeyName)
         Hkcu = Registry.Users
-        rockKey = Hkcu.CreateSubKey(path)
+        regKey = Hkcu.CreateSubKey(path)
 
-        If disable = True Then rockKey.SetValue(names, 0, RegistryValueKind.DWord)
-        rockKey.Close()
+        If disable = True Then regKey.SetValue(names, 0, RegistryValueKind.DWord)
+        regKey.Close()
         Hkcu.Close()
 
         unload_reg(strKeyName, True)
@@ -463,31 +463,31 @@ Public Class frmUninstall
     End Sub
 
     Private Sub EnableAdvanced(ByVal path As String, ByVal disable As Boolean, ByVal names As String)
-        Dim rockKey As RegistryKey, Hkcu As RegistryKey
+        Dim regKey As RegistryKey, Hkcu As RegistryKey
         Hkcu = Registry.Users
 
         ' CreateSubKey opens the key, or creates it if it is missing, so the 0 is written even
         ' when the policy key did not exist.
-        rockKey = Hkcu.CreateSubKey(path)
+        regKey = Hkcu.CreateSubKey(path)
 
 
-        If disable = True Then rockKey.SetValue(names, 0, RegistryValueKind.DWord)
-        rockKey.Close()
+        If disable = True Then regKey.SetValue(names, 0, RegistryValueKind.DWord)
+        regKey.Close()
 
 
     End Sub
     Private Sub Disable_explorer(ByVal path As String, ByVal disable As Boolean, ByVal ip_path As String, ByVal strKeyName As String, ByVal ID_path As Integer, ByVal names As String)
         Try
-            Dim rockKey As RegistryKey, Hkcu As RegistryKey
+            Dim regKey As RegistryKey, Hkcu As RegistryKey
 
             Hkcu = Registry.Users
 
 
             path = strKeyName & path
-            rockKey = Hkcu.CreateSubKey(path)
+            regKey = Hkcu.CreateSubKey(path)
 
-            If disable = True Then rockKey.SetValue(names, ID_path, RegistryValueKind.DWord)
-            rockKey.Close()
+            If disable = True Then regKey.SetValue(names, ID_path, RegistryValueKind.DWord)
+            regKey.Close()
         Catch ex As Exception
             MessageBox.Show(ex.ToString)
         End Try
