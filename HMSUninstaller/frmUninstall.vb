@@ -129,14 +129,14 @@ Public Class frmUninstall
     ''' </summary>
     Private Sub Disable(ByVal path As String, ByVal disable As Boolean, ByVal names As String, ByVal message As String, ByVal ip_path As String, ByVal strKeyName As String)
 
-        Dim regKey As RegistryKey, Hkcu As RegistryKey
+        Dim regKey As RegistryKey, HKU As RegistryKey
         load_reg(ip_path, strKeyName)
-        Hkcu = Registry.Users
-        regKey = Hkcu.CreateSubKey(path)
+        HKU = Registry.Users
+        regKey = HKU.CreateSubKey(path)
 
         If disable = True Then regKey.SetValue(names, 1, RegistryValueKind.DWord)
         regKey.Close()
-        Hkcu.Close()
+        HKU.Close()
 
         unload_reg(strKeyName, True)
     End Sub
@@ -147,14 +147,14 @@ Public Class frmUninstall
     ''' </summary>
     Private Sub Enable(ByVal path As String, ByVal disable As Boolean, ByVal names As String, ByVal message As String, ByVal ip_path As String, ByVal strKeyName As String)
 
-        Dim regKey As RegistryKey, Hkcu As RegistryKey
+        Dim regKey As RegistryKey, HKU As RegistryKey
         load_reg(ip_path, strKeyName)
-        Hkcu = Registry.Users
-        regKey = Hkcu.CreateSubKey(path)
+        HKU = Registry.Users
+        regKey = HKU.CreateSubKey(path)
 
         If disable = True Then regKey.SetValue(names, 0, RegistryValueKind.DWord)
         regKey.Close()
-        Hkcu.Close()
+        HKU.Close()
 
         unload_reg(strKeyName, True)
     End Sub
@@ -323,22 +323,22 @@ Public Class frmUninstall
         End Try
     End Sub
     Public Sub Registry_Entry(ByVal ip_path As String, ByVal strKeyName As String)
-        Dim HKCU As RegistryKey, path As String, key As RegistryKey
+        Dim HKU As RegistryKey, path As String, key As RegistryKey
         Load_hv()
         load_reg(ip_path, strKeyName)
         ' Every path below starts with strKeyName because the hive is mounted under
         ' HKEY_USERS\strKeyName.
         If bPathFound Then
             'User's Log-in
-            HKCU = Registry.Users
+            HKU = Registry.Users
             'Program Access Registry Keys
             If bProgramAccess = True Then
                 path = strKeyName.ToString & "\software\Microsoft\Windows\CurrentVersion\Policies\explorer"
                 ' The DisallowRun subkey is opened only to test that it exists. When it is
                 ' Nothing, both helpers return and neither the value nor the subkey is removed.
-                key = HKCU.OpenSubKey(path + "\DisallowRun", True)
-                DeleteRegistryValue(path, HKCU, key, bProgramAccess, "DisallowRun")
-                DeleteRegistryEntry(path, HKCU, key, bProgramAccess, "DisallowRun")
+                key = HKU.OpenSubKey(path + "\DisallowRun", True)
+                DeleteRegistryValue(path, HKU, key, bProgramAccess, "DisallowRun")
+                DeleteRegistryEntry(path, HKU, key, bProgramAccess, "DisallowRun")
             End If
             'Computer and Internet Access Registry Keys
             If bComputerInternetAccess = True Then
@@ -346,12 +346,12 @@ Public Class frmUninstall
 
                 ' DeleteRegistryValue closes the key it is given, so the key is reopened before
                 ' each of the three proxy values is removed.
-                key = HKCU.OpenSubKey(path, True)
-                DeleteRegistryValue(path, HKCU, key, bComputerInternetAccess, "ProxyEnable")
-                key = HKCU.OpenSubKey(path, True)
-                DeleteRegistryValue(path, HKCU, key, bComputerInternetAccess, "ProxyServer")
-                key = HKCU.OpenSubKey(path, True)
-                DeleteRegistryValue(path, HKCU, key, bComputerInternetAccess, "ProxyOverride")
+                key = HKU.OpenSubKey(path, True)
+                DeleteRegistryValue(path, HKU, key, bComputerInternetAccess, "ProxyEnable")
+                key = HKU.OpenSubKey(path, True)
+                DeleteRegistryValue(path, HKU, key, bComputerInternetAccess, "ProxyServer")
+                key = HKU.OpenSubKey(path, True)
+                DeleteRegistryValue(path, HKU, key, bComputerInternetAccess, "ProxyOverride")
 
                 RemoveUserLoginRestrictions(strKeyName)
             End If
@@ -377,16 +377,16 @@ Public Class frmUninstall
 
                 ' The Shell value and any Shell subkey under Winlogon are both removed, but only
                 ' when the Shell subkey exists.
-                key = HKCU.OpenSubKey(path + "\Shell", True)
-                DeleteRegistryValue(path, HKCU, key, bLockoutUser, "Shell")
-                DeleteRegistryEntry(path, HKCU, key, bLockoutUser, "Shell")
+                key = HKU.OpenSubKey(path + "\Shell", True)
+                DeleteRegistryValue(path, HKU, key, bLockoutUser, "Shell")
+                DeleteRegistryEntry(path, HKU, key, bLockoutUser, "Shell")
             End If
-            HKCU.Close()
-            ' HKCU is closed before this unload.
+            HKU.Close()
+            ' HKU is closed before this unload.
             unload_reg(strKeyName, True)
         End If
     End Sub
-    Public Sub DeleteRegistryEntry(ByVal path As String, ByVal HKCU As RegistryKey, ByVal key As RegistryKey, ByVal disable As Boolean, ByVal names As String)
+    Public Sub DeleteRegistryEntry(ByVal path As String, ByVal HKU As RegistryKey, ByVal key As RegistryKey, ByVal disable As Boolean, ByVal names As String)
 
         ' A Nothing key means the entry is absent. The method returns without deleting anything.
         If key Is Nothing Then
@@ -394,7 +394,7 @@ Public Class frmUninstall
         Else
             If disable = True Then
                 key.Close()
-                key = HKCU.OpenSubKey(path, True)
+                key = HKU.OpenSubKey(path, True)
                 ' With False, DeleteSubKey does not throw when the subkey is already gone.
                 key.DeleteSubKey(names, False)
             End If
@@ -402,14 +402,14 @@ Public Class frmUninstall
         key.Close()
 
     End Sub
-    Public Sub DeleteRegistryValue(ByVal path As String, ByVal HKCU As RegistryKey, ByVal key As RegistryKey, ByVal disable As Boolean, ByVal names As String)
+    Public Sub DeleteRegistryValue(ByVal path As String, ByVal HKU As RegistryKey, ByVal key As RegistryKey, ByVal disable As Boolean, ByVal names As String)
 
         If key Is Nothing Then
             Return
         Else
             If disable = True Then
                 key.Close()
-                key = HKCU.OpenSubKey(path, True)
+                key = HKU.OpenSubKey(path, True)
                 ' With False, DeleteValue does not throw when the value is already gone.
                 key.DeleteValue(names, False)
             End If
@@ -463,12 +463,12 @@ Public Class frmUninstall
     End Sub
 
     Private Sub EnableAdvanced(ByVal path As String, ByVal disable As Boolean, ByVal names As String)
-        Dim regKey As RegistryKey, Hkcu As RegistryKey
-        Hkcu = Registry.Users
+        Dim regKey As RegistryKey, HKU As RegistryKey
+        HKU = Registry.Users
 
         ' CreateSubKey opens the key, or creates it if it is missing, so the 0 is written even
         ' when the policy key did not exist.
-        regKey = Hkcu.CreateSubKey(path)
+        regKey = HKU.CreateSubKey(path)
 
 
         If disable = True Then regKey.SetValue(names, 0, RegistryValueKind.DWord)
@@ -478,13 +478,13 @@ Public Class frmUninstall
     End Sub
     Private Sub Disable_explorer(ByVal path As String, ByVal disable As Boolean, ByVal ip_path As String, ByVal strKeyName As String, ByVal ID_path As Integer, ByVal names As String)
         Try
-            Dim regKey As RegistryKey, Hkcu As RegistryKey
+            Dim regKey As RegistryKey, HKU As RegistryKey
 
-            Hkcu = Registry.Users
+            HKU = Registry.Users
 
 
             path = strKeyName & path
-            regKey = Hkcu.CreateSubKey(path)
+            regKey = HKU.CreateSubKey(path)
 
             If disable = True Then regKey.SetValue(names, ID_path, RegistryValueKind.DWord)
             regKey.Close()
