@@ -476,7 +476,7 @@ Public Class frmUninstall
 
 
     End Sub
-    Private Sub Disable_explorer(ByVal path As String, ByVal disable As Boolean, ByVal ip_path As String, ByVal strKeyName As String, ByVal ID_path As Integer, ByVal names As String)
+    Private Sub Disable_explorer(ByVal path As String, ByVal disable As Boolean, ByVal ip_path As String, ByVal strKeyName As String, ByVal value As Integer, ByVal names As String)
         Try
             Dim regKey As RegistryKey, HKU As RegistryKey
 
@@ -486,7 +486,7 @@ Public Class frmUninstall
             path = strKeyName & path
             regKey = HKU.CreateSubKey(path)
 
-            If disable = True Then regKey.SetValue(names, ID_path, RegistryValueKind.DWord)
+            If disable = True Then regKey.SetValue(names, value, RegistryValueKind.DWord)
             regKey.Close()
         Catch ex As Exception
             MessageBox.Show(ex.ToString)
