@@ -19,7 +19,7 @@ Partial Public Class EntryTheme
     ''' Both this and pbxClose_Click handle pbxClose.Click, so one click disposes the parent form
     ''' and, unless reg_close is True, also exits the application.
     ''' </summary>
-    Private Sub pbxClose_ExitApplication(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pbxClose.Click
+    Private Sub pbxClose_ExitApplication(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pbxClose.Click
         If reg_close = False Then
             Application.Exit()
         End If
