@@ -333,7 +333,7 @@ Public Class frmUninstall
             HKU = Registry.Users
             'Program Access Registry Keys
             If bProgramAccess = True Then
-                path = strKeyName.ToString & "\software\Microsoft\Windows\CurrentVersion\Policies\explorer"
+                path = strKeyName & "\software\Microsoft\Windows\CurrentVersion\Policies\explorer"
                 ' The DisallowRun subkey is opened only to test that it exists. When it is
                 ' Nothing, both helpers return and neither the value nor the subkey is removed.
                 key = HKU.OpenSubKey(path + "\DisallowRun", True)
@@ -342,7 +342,7 @@ Public Class frmUninstall
             End If
             'Computer and Internet Access Registry Keys
             If bComputerInternetAccess = True Then
-                path = strKeyName.ToString & "\software\Microsoft\Windows\CurrentVersion\Internet Settings"
+                path = strKeyName & "\software\Microsoft\Windows\CurrentVersion\Internet Settings"
 
                 ' DeleteRegistryValue closes the key it is given, so the key is reopened before
                 ' each of the three proxy values is removed.
@@ -373,7 +373,7 @@ Public Class frmUninstall
             End If
             'Lockout User Registry Keys
             If bLockoutUser = True Then
-                path = strKeyName.ToString & "\software\Microsoft\Windows NT\CurrentVersion\Winlogon"
+                path = strKeyName & "\software\Microsoft\Windows NT\CurrentVersion\Winlogon"
 
                 ' The Shell value and any Shell subkey under Winlogon are both removed, but only
                 ' when the Shell subkey exists.
@@ -530,9 +530,6 @@ Public Class frmUninstall
         strClienttech = "peltetroclient"
         strCSSTech = "peltetro"
         strCSSWebFilter = "csswebfiltering"
-        strClienttech = strClienttech.ToLower
-        strCSSTech = strCSSTech.ToLower
-        strCSSWebFilter = strCSSWebFilter.ToLower
 
         Dim bTerminate As Boolean = False
         For Each PM As Process In ProcessCol
