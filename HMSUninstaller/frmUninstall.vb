@@ -63,9 +63,7 @@ Public Class frmUninstall
     End Sub
     'Prepare the tooltip help file
     Private Sub PrepareHelpToolTip()
-        Dim strHelp As String = ""
-        strHelp = "1. Click OK to proceed with Application Uninstall."
-        EntryTheme1.ToolTipText = strHelp
+        EntryTheme1.ToolTipText = "1. Click OK to proceed with Application Uninstall."
         EntryTheme1.ToolTipTitle = "Application Uninstall Guide"
     End Sub
     Private Sub Load_hv()
@@ -419,7 +417,7 @@ Public Class frmUninstall
     Public Sub RemoveUserLoginRestrictions(ByVal strUserName As String)
         Try
             Dim p As Process
-            Dim AT As Integer, BAT_LOCATION As String, EXE As Integer
+            Dim AT As Integer, BAT_LOCATION As String
             BAT_LOCATION = Application.StartupPath & "\NetUser.bat"
 
             p = New Process
@@ -442,8 +440,7 @@ Public Class frmUninstall
             '===== WAIT PROCESS TO FINISH
             p.WaitForExit()
 
-            EXE = p.ExitCode()
-            If EXE > 0 Then
+            If p.ExitCode > 0 Then
                 AT = 1
                 If p.HasExited = False Then p.Kill()
                 System.Windows.Forms.MessageBox.Show("Failed to update the login hours for the user:" & strUserName & "...", strUserName & "Status", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
@@ -457,9 +454,7 @@ Public Class frmUninstall
 
     End Sub
     Private Sub RegEnable(ByVal strRegName As String, ByVal strRegKeyPath As String)
-        Dim strfullpath As String
-        strfullpath = strKeyName & strRegKeyPath
-        EnableAdvanced(strfullpath, True, strRegName)
+        EnableAdvanced(strKeyName & strRegKeyPath, True, strRegName)
     End Sub
 
     Private Sub EnableAdvanced(ByVal path As String, ByVal disable As Boolean, ByVal names As String)
@@ -495,7 +490,6 @@ Public Class frmUninstall
     End Sub
     Private Function IsFileBusy() As Boolean
 
-        Dim BusyResult As Boolean = False
         Dim ProcessCol() As Process
         ProcessCol = Process.GetProcesses()
 
@@ -518,7 +512,7 @@ Public Class frmUninstall
             End Try
         Next
 
-        Return BusyResult
+        Return False
 
     End Function
     Public Sub TerminateProcess()
@@ -547,8 +541,6 @@ Public Class frmUninstall
     End Sub
 
     Private Sub pbxOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pbxOK.Click
-        Dim str As String
-
         Dim UninstallerCmdArg As String
 
         Dim HKLM As RegistryKey, key As RegistryKey, keySrv As RegistryKey
@@ -564,10 +556,7 @@ Public Class frmUninstall
             End If
 
         End If
-        UninstallerCmdArg = ""
-
-        str = Environment.ExpandEnvironmentVariables("%windir%\system32")
-        UninstallerCmdArg = str & "\MsiExec.exe /X{81D6650E-6B5C-4E6A-AE69-FE5CAA7360BB}"
+        UninstallerCmdArg = Environment.ExpandEnvironmentVariables("%windir%\system32") & "\MsiExec.exe /X{81D6650E-6B5C-4E6A-AE69-FE5CAA7360BB}"
         
         Dim fnote As New FileInfo(Application.StartupPath & "\Uninstall.bat")
         ' The batch file is written and run only if Uninstall.bat already exists. Its old content
