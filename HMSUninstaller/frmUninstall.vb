@@ -585,7 +585,7 @@ Public Class frmUninstall
     End Sub
     Private Sub frmUninstall_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         'When user press Enter in the keyboard it will automatically invoke the pbxOK_Click event handler
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             ' KeyPreview is True, so Enter from any control reaches this handler. It calls the OK
             ' handler even while pbxOK is disabled.
             pbxOK_Click(sender, e)
